@@ -39,31 +39,30 @@ Public Class Form2
 
         With mySmtpClient
             .Port = 25
-            .Host = "smtp.gmail.com"
+            .Host = My.Settings.ServidorSmtp
             .Credentials = New Net.NetworkCredential("remitente@correo.example", "YOUR_PASSWORD")
             .EnableSsl = True
         End With
 
-        ' Reads the file that Exportar writes, so export must happen first; a missing file throws
-        ' here, before the Try.
-        Dim adjunto As New System.Net.Mail.Attachment("C:\DatosListBox.txt")
-
-        'compose mail message
-        With myMessage
-            .From = _
-             New System.Net.Mail.MailAddress("remitente@correo.example")
-            ' A malformed or empty address also throws here, outside the Try.
-            .To.Add(txtcorreo.Text)
-            .Subject = "Prueba 1"
-            ' ListBox.Text is only the selected item's text, empty when nothing is selected.
-            .Body = lb1.Text
-            .IsBodyHtml = True
-            .Priority = System.Net.Mail.MailPriority.Normal
-            .Attachments.Add(adjunto)
-        End With
-
         Try
-            mySmtpClient.Send(myMessage)
+            ' Using suelta el archivo adjunto, para que se pueda volver a exportar
+            Using adjunto As New System.Net.Mail.Attachment("C:\DatosListBox.txt")
+
+                'compose mail message
+                With myMessage
+                    .From = _
+                     New System.Net.Mail.MailAddress("remitente@correo.example")
+                    .To.Add(txtcorreo.Text)
+                    .Subject = "Prueba 1"
+                    ' ListBox.Text is only the selected item's text, empty when nothing is selected.
+                    .Body = lb1.Text
+                    .IsBodyHtml = True
+                    .Priority = System.Net.Mail.MailPriority.Normal
+                    .Attachments.Add(adjunto)
+                End With
+
+                mySmtpClient.Send(myMessage)
+            End Using
 
             'show confirmación
             MessageBox.Show("Su mensaje de correo ha sido enviado.", "Correo enviado", MessageBoxButtons.OK)

@@ -10,18 +10,22 @@ Public Class Form2
         ' Definir la ruta y el nombre del archivo de exportación
         Dim rutaArchivo As String = "C:\DatosListBox.txt"
 
-        ' Crear el archivo y escribir los datos del ListBox
-        Using streamWriter As New System.IO.StreamWriter(rutaArchivo)
-            ' Items must be strings or the loop cast throws; the file is overwritten on every
-            ' export.
-            For Each item As String In lb1.Items
-                ' Escribir cada elemento del ListBox en una línea del archivo
-                streamWriter.WriteLine(item)
-            Next
-        End Using
+        Try
+            ' Crear el archivo y escribir los datos del ListBox
+            Using streamWriter As New System.IO.StreamWriter(rutaArchivo)
+                ' Items must be strings or the loop cast throws; the file is overwritten on every
+                ' export.
+                For Each item As String In lb1.Items
+                    ' Escribir cada elemento del ListBox en una línea del archivo
+                    streamWriter.WriteLine(item)
+                Next
+            End Using
 
-        ' Mostrar mensaje de confirmación
-        MsgBox("Datos exportados correctamente.")
+            ' Mostrar mensaje de confirmación
+            MsgBox("Datos exportados correctamente.")
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "Error al exportar", MessageBoxButtons.OK)
+        End Try
     End Sub
 
     Private Sub btnSalir_Click(sender As System.Object, e As System.EventArgs) Handles btnSalir.Click

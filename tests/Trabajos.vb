@@ -55,6 +55,12 @@ Public Class Trabajos
     <Fact> Public Sub ExportarEscribeLaListaEnElArchivo()
         IO.File.Delete("C:\DatosListBox.txt")
         MostrarLista("eth0", "wlan0")
+        IO.Directory.CreateDirectory("C:\DatosListBox.txt") ' un archivo que no se puede escribir
+        Try
+            Assert.Equal("Error al exportar", Pulsar(Exportacion.btnExportar))
+        Finally
+            IO.Directory.Delete("C:\DatosListBox.txt")
+        End Try
         Assert.NotNull(Pulsar(Exportacion.btnExportar))
         Assert.Equal({"eth0", "wlan0"}, IO.File.ReadAllLines("C:\DatosListBox.txt"))
     End Sub
@@ -89,11 +95,14 @@ Public Class Trabajos
         Assert.Contains(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("eth0" & vbLf & "wlan0" & vbLf)), mensaje)
     End Sub
 
-    <Fact> Public Sub EnviarSinDireccionMuestraElErrorYNoManda()
+    <Fact> Public Sub EnviarSinDireccionOSinArchivoMuestraElErrorYNoManda()
         Dim envio = EnviarA("")
         Assert.Equal("Error al enviar correo", envio.Titulo)
         Assert.Empty(envio.Recibidos)
         Assert.NotNull(Pulsar(Exportacion.btnExportar)) ' el adjunto ya no retiene el archivo
+        IO.File.Delete("C:\DatosListBox.txt")
+        Exportacion.txtcorreo.Text = "destino@correo.example"
+        Assert.Equal("Error al enviar correo", Pulsar(Exportacion.btnenviar)) ' sin exportar antes
     End Sub
 
 End Class

@@ -1,5 +1,3 @@
-Imports System.Net.NetworkInformation
-
 ' Un test por trabajo, a través de los formularios tal como el programa los une.
 Public Class Trabajos
 
